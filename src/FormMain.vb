@@ -72,10 +72,10 @@ Public Class FormMain
         Dim imgBlank As Bitmap, imgDL As Bitmap
         If File.Exists(ModuleMain.strDirBase & "\blank_image.png") = False Then
             imgBlank = CType(ImageList1.Images(0), Bitmap)
-            imgBlank.Save(ModuleMain.strDirBase & "\blank_image.png", System.Drawing.Imaging.ImageFormat.Png)
+            imgBlank.Save(Path.Combine(ModuleMain.strDirBase, "blank_image.png"), System.Drawing.Imaging.ImageFormat.Png)
             imgBlank.Dispose()
             imgDL = CType(ImageList1.Images(1), Bitmap)
-            imgDL.Save(ModuleMain.strDirBase & "\getting_file.png", System.Drawing.Imaging.ImageFormat.Png)
+            imgDL.Save(Path.Combine(ModuleMain.strDirBase, "getting_file.png"), System.Drawing.Imaging.ImageFormat.Png)
             imgDL.Dispose()
         End If
 
@@ -118,7 +118,7 @@ Public Class FormMain
         objSR = New StreamReader(ModuleMain.strPathDat, GetEncoding("shift_jis"))
         Dim strTempDAT As String = objSR.ReadToEnd
         objSR.Close()
-        strTempDAT = Regex.Replace(strTempDAT, "\.\.\/test\/read\.cgi\/.*\/" & ModuleMain.strDatID & "\/", "#")
+        strTempDAT = Regex.Replace(strTempDAT, "\.\.\/test\/read\.cgi\/.*?\/" & ModuleMain.strDatID & "\/", "#")
         strTempDAT = strTempDAT.Replace(" target=""_blank"">", " onclick=""return false;"">")
         strTempDAT = strTempDAT.Replace("</a>", "")
         strTempDAT = Regex.Replace(strTempDAT, ">&gt;&gt;[0-9,\-]+", "$&</a>")
@@ -504,13 +504,13 @@ Public Class FormMain
                     strArgs = ModuleMain.htConfig("BrowserArg").ToString.Replace("[URL]", e.Url.AbsoluteUri)
                     Diagnostics.Process.Start(CStr(ModuleMain.htConfig("BrowserPath")), strArgs)
                 Catch ex As Exception
-                    ModuleMain.subErrorMessage("WebBrowser1_Navigating#1", e)
+                    ModuleMain.subErrorMessage("WebBrowser1_Navigating#1", ex)
                 End Try
             Else
                 Try
                     Diagnostics.Process.Start(e.Url.ToString)
                 Catch ex As Exception
-                    ModuleMain.subErrorMessage("WebBrowser1_Navigating#2", e)
+                    ModuleMain.subErrorMessage("WebBrowser1_Navigating#2", ex)
                 End Try
             End If
         End If
@@ -550,13 +550,13 @@ Public Class FormMain
                     strArgs = ModuleMain.htConfig("BrowserArg").ToString.Replace("[URL]", e.Url.AbsoluteUri)
                     Diagnostics.Process.Start(CStr(ModuleMain.htConfig("BrowserPath")), strArgs)
                 Catch ex As Exception
-                    ModuleMain.subErrorMessage("WebBrowser2_Navigating#1", e)
+                    ModuleMain.subErrorMessage("WebBrowser2_Navigating#1", ex)
                 End Try
             Else
                 Try
                     Diagnostics.Process.Start(e.Url.ToString)
                 Catch ex As Exception
-                    ModuleMain.subErrorMessage("WebBrowser2_Navigating#2", e)
+                    ModuleMain.subErrorMessage("WebBrowser2_Navigating#2", ex)
                 End Try
             End If
         End If
