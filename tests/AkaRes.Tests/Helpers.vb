@@ -17,9 +17,10 @@ Friend Module Helpers
         File.WriteAllText(strPath, strText, Encoding.GetEncoding("shift_jis"))
     End Sub
 
-    'Writes a thread as a thread browser leaves it: <dir>/1234567890.dat and .idx; returns the DAT path
+    'Writes a thread as a thread browser leaves it: thread/1234567890.dat and .idx beside the tests;
+    'returns the DAT path
     Friend Function WriteThread(ByVal ParamArray strPosts() As String) As String
-        Dim strDir As String = Path.Combine(Path.GetTempPath(), "akares-" & Guid.NewGuid.ToString("N"))
+        Dim strDir As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "thread")
         Directory.CreateDirectory(strDir)
         Dim strDat As String = Path.Combine(strDir, "1234567890.dat")
         WriteSjis(Path.ChangeExtension(strDat, ".idx"), "テストスレ" & vbLf)

@@ -12,7 +12,7 @@ Public Class StartTests
         Dim frmMain As FormMain = Global.AkaRes.My.MyProject.Forms.FormMain
         ModuleMain.strPathDat = WriteThread(strPosts)
         ModuleMain.strPathIdx = Path.ChangeExtension(ModuleMain.strPathDat, ".idx")
-        ModuleMain.strDatID = "1234567890"
+        ModuleMain.strDatID = Path.GetFileNameWithoutExtension(ModuleMain.strPathDat)
         ModuleMain.strUrlThread = "http://news.example/test/read.cgi/news/1234567890/"
 
         frmMain.subPageUpdate()
