@@ -180,7 +180,7 @@ Module ModuleMain
             Else
 
                 strHtml += "<span onmouseover=" + Chr(34) + "if (document." + strImageName + ".src.indexOf('blank_image.png')>=0){document." + strImageName +
-                               ".src='" + strGetting + "'};document." + strImageName + ".src='" + strUrl + "';document." + strImageName + ".height='100'" + Chr(34) + ">" + vbNewLine
+                               ".src='" + strGetting + "'};document." + strImageName + ".src='" + strUrl.Replace("'", "\'").Replace("&", "&amp;") + "';document." + strImageName + ".height='100'" + Chr(34) + ">" + vbNewLine
 
                 strHtml += "<a href=" + Chr(34) + strUrl + Chr(34) + "><img name=" + Chr(34) + strImageName + Chr(34) +
                            " src=" + Chr(34) + strBlank + Chr(34) + " style=" + Chr(34) + "border:0;" + Chr(34) + "></a></span>" + vbNewLine

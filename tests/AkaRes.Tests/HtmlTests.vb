@@ -32,13 +32,15 @@ Public Class HtmlTests
         ModuleMain.intImageCount(1) = 0
         ModuleMain.intImageCount(2) = 0
         ModuleMain.strDirBase = "C:\AkaRes"
-        Dim strText As String = String.Concat(Enumerable.Range(1, 11).Select(Function(i) " ttp://img.example/" & i & ".png"))
+        Dim strText As String = String.Concat(Enumerable.Range(1, 11).Select(Function(i) " ttp://img.example/" & i & ".png")) & " ttp://img.example/tom's&jerry.png"
 
         Dim strHtml As String = ModuleMain.fncImageThumb(1, strText)
 
         Assert.Contains("<img name=""im10"" src=""http://img.example/10.png"" height=""100""", strHtml)
         Assert.Contains("<img name=""im11"" src=""file:///C:/AkaRes/blank_image.png""", strHtml)
         Assert.Contains("document.im11.src='file:///C:/AkaRes/getting_file.png'};document.im11.src='http://img.example/11.png'", strHtml)
+        'the script keeps an apostrophe and an ampersand of the URL inside its string
+        Assert.Contains("document.im12.src='http://img.example/tom\'s&amp;jerry.png';", strHtml)
         Assert.StartsWith("<a href=""http://img.example/a.gif""><img name=""im1"" src=""http://img.example/a.gif""",
                           ModuleMain.fncImageThumb(2, "ttp://img.example/a.gif"))
     End Sub
