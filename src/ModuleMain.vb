@@ -262,18 +262,18 @@ Module ModuleMain
     Public Sub subAds(ByVal strTitle As String)
 
         Dim reqHttp As HttpWebRequest
-        Dim resHttp As HttpWebResponse
+        Dim resHttp As HttpWebResponse = Nothing
         Dim strm As Stream
         Dim objReader As StreamReader
         Dim strText As String
         Dim strAdsUrlFull As String
         Dim strStart As String
         Dim strFinish As String
-        Dim strIndexStart As Short
-        Dim strIndexFinish As Short
+        Dim strIndexStart As Integer
+        Dim strIndexFinish As Integer
 
         Try
-            strAdsUrlFull = strAdsUrl + "?url=" + Uri.EscapeUriString(strUrlThread) + "&" + "title=" + Uri.EscapeUriString(strTitle)
+            strAdsUrlFull = strAdsUrl + "?url=" + Uri.EscapeDataString(strUrlThread) + "&" + "title=" + Uri.EscapeDataString(strTitle)
 
             reqHttp = DirectCast(WebRequest.Create(strAdsUrlFull), HttpWebRequest)
             reqHttp.Timeout = 2000
@@ -286,20 +286,22 @@ Module ModuleMain
 
             strStart = "<!-- Ad1 Begin -->"
             strFinish = "<!-- Ad1 End -->"
-            strIndexStart = CShort(strText.IndexOf(strStart))
-            strIndexFinish = CShort(strText.IndexOf(strFinish))
+            strIndexStart = CInt(strText.IndexOf(strStart))
+            strIndexFinish = CInt(strText.IndexOf(strFinish))
             strHtmlAd1 = strText.Substring(strIndexStart, strIndexFinish - strIndexStart + strFinish.Length)
 
             strStart = "<!-- Ad2 Begin -->"
             strFinish = "<!-- Ad2 End -->"
-            strIndexStart = CShort(strText.IndexOf(strStart))
-            strIndexFinish = CShort(strText.IndexOf(strFinish))
+            strIndexStart = CInt(strText.IndexOf(strStart))
+            strIndexFinish = CInt(strText.IndexOf(strFinish))
             strHtmlAd2 = strText.Substring(strIndexStart, strIndexFinish - strIndexStart + strFinish.Length)
 
         Catch ex As Exception
 
             strHtmlAd1 = ""
             strHtmlAd2 = ""
+        Finally
+            If resHttp IsNot Nothing Then resHttp.Close()
         End Try
     End Sub
 
