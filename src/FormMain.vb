@@ -214,8 +214,8 @@ Public Class FormMain
     '旧 OrgRes
     Public Sub subViewTab1(ByVal strTitle As String, ByVal strArrDat() As String)
 
-        Dim tmp(1) As String, strSource As String
-        Dim strArrRes(), strArrDat1() As String
+        Dim strSource As String
+        Dim strArrDat1() As String
         Dim strBodyPart As String = ""
 
         'レスのループ
@@ -306,8 +306,8 @@ Public Class FormMain
     '旧 sysyoboard
     Public Sub subViewTab2(ByVal strTitle As String, ByVal strArrDat() As String)
 
-        Dim tmp(1) As String, strSource As String
-        Dim strArrRes(), strArrDat1() As String
+        Dim strSource As String
+        Dim strArrDat1() As String
         Dim strBodyPart As String = ""
 
         'レスのループ
