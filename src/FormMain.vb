@@ -79,13 +79,13 @@ Public Class FormMain
             imgDL.Dispose()
         End If
 
-        Dim strAppName As String = System.IO.Path.GetFileName(System.Reflection.Assembly.GetExecutingAssembly().Location)
+        Dim strExeName As String = System.IO.Path.GetFileName(System.Reflection.Assembly.GetExecutingAssembly().Location)
         Dim strSource As String = ""
         'メイン描画(UI)
         If strUrlThread = "" Or IsDBNull(strUrlThread) Or Not File.Exists(strPathDat) Then
             '(1)スレURLがnull・DBNullかDATがない場合
             TabControl1.SelectedIndex = 0
-            strSource = "<div align=""center"" style=""color:red;""><br>アプリケーション起動時にコマンドラインオプションを指定してください。<br><br>" & strAppName & " [スレのURL] [DATファイルのパス]</div>"
+            strSource = "<div align=""center"" style=""color:red;""><br>アプリケーション起動時にコマンドラインオプションを指定してください。<br><br>" & strExeName & " [スレのURL] [DATファイルのパス]</div>"
             WebBrowser1.DocumentText = strSource
             Exit Sub
         Else
