@@ -269,8 +269,8 @@ Module ModuleMain
         Dim strAdsUrlFull As String
         Dim strStart As String
         Dim strFinish As String
-        Dim strIndexStart As Integer
-        Dim strIndexFinish As Integer
+        Dim intIndexStart As Integer
+        Dim intIndexFinish As Integer
 
         Try
             strAdsUrlFull = strAdsUrl + "?url=" + Uri.EscapeDataString(strUrlThread) + "&" + "title=" + Uri.EscapeDataString(strTitle)
@@ -286,15 +286,15 @@ Module ModuleMain
 
             strStart = "<!-- Ad1 Begin -->"
             strFinish = "<!-- Ad1 End -->"
-            strIndexStart = CInt(strText.IndexOf(strStart))
-            strIndexFinish = CInt(strText.IndexOf(strFinish))
-            strHtmlAd1 = strText.Substring(strIndexStart, strIndexFinish - strIndexStart + strFinish.Length)
+            intIndexStart = strText.IndexOf(strStart)
+            intIndexFinish = strText.IndexOf(strFinish)
+            strHtmlAd1 = strText.Substring(intIndexStart, intIndexFinish - intIndexStart + strFinish.Length)
 
             strStart = "<!-- Ad2 Begin -->"
             strFinish = "<!-- Ad2 End -->"
-            strIndexStart = CInt(strText.IndexOf(strStart))
-            strIndexFinish = CInt(strText.IndexOf(strFinish))
-            strHtmlAd2 = strText.Substring(strIndexStart, strIndexFinish - strIndexStart + strFinish.Length)
+            intIndexStart = strText.IndexOf(strStart)
+            intIndexFinish = strText.IndexOf(strFinish)
+            strHtmlAd2 = strText.Substring(intIndexStart, intIndexFinish - intIndexStart + strFinish.Length)
 
         Catch ex As Exception
 
