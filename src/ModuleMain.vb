@@ -635,9 +635,9 @@ Module ModuleMain
 
         If File.Exists(strDirBase + "\popup.js") Then
 
-            Dim streamsbasic As New StreamReader(strDirBase + "\popup.js", Encoding.GetEncoding("shift_jis"))
-            Dim strScriptPopup As String = streamsbasic.ReadToEnd
-            streamsbasic.Close()
+            Dim srPopup As New StreamReader(strDirBase + "\popup.js", Encoding.GetEncoding("shift_jis"))
+            Dim strScriptPopup As String = srPopup.ReadToEnd
+            srPopup.Close()
 
             strJs += "<script type=" + Chr(34) + "text/javascript" + Chr(34) + ">" + vbNewLine
             strJs += "<!--" + vbNewLine
