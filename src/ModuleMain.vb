@@ -166,7 +166,6 @@ Module ModuleMain
 
             strUrl = m.Value
 
-            strUrl = Regex.Replace(strUrl, "ttp://[-_.!~*'()a-zA-Z0-9;/?:@&=+$,%#]+(\.jpg|\.gif|\.png)", "$&", RegexOptions.IgnoreCase)
             strUrl = strUrl.Replace("ttp://", "http://")
 
             intImageCount(intTabNo) += 1
