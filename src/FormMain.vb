@@ -21,7 +21,7 @@ Public Class FormMain
         '非表示
         Me.Text = " "
 
-        '乱数ジェネレータ・バロン
+        '乱数ジェネレータの初期化
         Randomize()
 
         Dim strCLargs(1) As String, n As Integer, argv As String
